@@ -8,6 +8,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     Public Class ip_birthentrysearch_aspx
         Inherits Global.IP_BirthEntrySearch
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -376,7 +377,7 @@ Namespace ASP
             dvMain = div
             div.TemplateControl = Me
             div.ID = "dvMain"
-            DirectCast(div, IAttributeAccessor).SetAttribute("style", "width: 100%; padding: 3px;box-sizing:border-box;margin-top:36px;height:553px /*margin: 5px; margin-top: 5%*/")
+            DirectCast(div, IAttributeAccessor).SetAttribute("style", "width: 100%; padding: 3px;box-sizing:border-box;margin-top:36px;height:553px")
             DirectCast(div, IAttributeAccessor).SetAttribute("class", "LGBorder")
             Dim fromDate, toDate, patientId, patientName As HtmlInputText
             Dim searchButton, clearButton As HtmlInputButton
