@@ -3,6 +3,9 @@ Imports System.Net
 Imports System.Net.Http
 Imports System.Text.RegularExpressions
 Imports Npgsql
+Imports OpenQA.Selenium
+Imports OpenQA.Selenium.Chrome
+Imports OpenQA.Selenium.Support.UI
 Imports Xunit
 
 ' The jobs of the Birth Entry Search page, over HTTP against the site that run.sh serves, on rows of their own.
@@ -134,5 +137,54 @@ Public Class BirthEntrySearchTests
         result = Search("", "", "", "%o'neil")
         Assert.Contains("MARY ONEIL", result)
         Assert.DoesNotContain("ANNA SMITH", result)
+    End Sub
+
+    ' In headless Chromium: date pickers, a sortable paged table set up again after the async Search, warnings, Clear and the close image.
+    <Fact>
+    Public Sub InTheBrowserThePageWorks()
+        Dim options As New ChromeOptions With {.BinaryLocation = "/usr/bin/chromium"}
+        options.AddArguments("--headless", "--no-sandbox", "--disable-gpu", "--disable-quic", "--no-first-run",
+                             "--disable-background-networking", "--disable-component-update", "--disable-sync")
+        Using driver As New ChromeDriver(ChromeDriverService.CreateDefaultService("/usr/bin", "chromedriver"), options)
+            driver.ExecuteCdpCommand("Page.addScriptToEvaluateOnNewDocument", New Dictionary(Of String, Object) From {
+                {"source", "window.scriptErrors = []; window.addEventListener('error', function (e) { scriptErrors.push(e.message); });"}})
+            driver.Navigate().GoToUrl(Url)
+            Dim wait As New WebDriverWait(driver, TimeSpan.FromSeconds(10))
+            Dim js As IJavaScriptExecutor = driver
+
+            For Each box As String In {"txtSearchFromdate", "txtSearchToDate"}
+                driver.FindElement(By.Id(box)).Click()
+                Assert.True(driver.FindElement(By.Id("ui-datepicker-div")).Displayed)
+                driver.FindElement(By.Id(box)).SendKeys(Keys.Escape)
+            Next
+
+            Dim birthDate As IWebElement = driver.FindElement(By.CssSelector("#tblBirthSearch th"))
+            birthDate.Click()
+            birthDate.Click()
+            Assert.Contains("MARY ONEIL", driver.FindElement(By.CssSelector("#tblBirthSearch tbody tr")).Text)
+            Assert.True(driver.FindElement(By.Id("tblBirthSearch_paginate")).Displayed)
+
+            js.ExecuteScript("window.notReloaded = true; document.getElementById('tblBirthSearch').searched = true;")
+            driver.FindElement(By.Id("txtSearchPatientName")).SendKeys("%smith")
+            driver.FindElement(By.Id("btnSearchBirthEntry")).Click()
+            wait.Until(Function(d) CBool(js.ExecuteScript("return !document.getElementById('tblBirthSearch').searched;")))
+            Assert.Equal("ANNA SMITH", driver.FindElement(By.CssSelector("#tblBirthSearch tbody td:nth-child(3)")).Text)
+            Assert.True(CBool(js.ExecuteScript("return window.notReloaded && $('#tblBirthSearch').hasClass('dataTable') && $('#txtSearchToDate').hasClass('hasDatepicker');")))
+
+            js.ExecuteScript("$('#txtSearchFromdate').val('" & Dmy(_month.AddDays(5)) & "'); $('#txtSearchToDate').val('" & Dmy(_month) & "');")
+            driver.FindElement(By.Id("btnSearchBirthEntry")).Click()
+            Dim dialog As IWebElement = wait.Until(Function(d) d.FindElement(By.CssSelector(".ui-dialog")))
+            Assert.Contains("From date cannot be greater than to date.", dialog.Text)
+            dialog.FindElement(By.TagName("button")).Click()
+
+            driver.FindElement(By.Id("txtSearchPatientID")).SendKeys("101")
+            driver.FindElement(By.Id("btnClearSearch")).Click()
+            Assert.Equal(0L, js.ExecuteScript("return $('#txtSearchFromdate, #txtSearchToDate, #txtSearchPatientID, #txtSearchPatientName').filter(function () { return this.value !== ''; }).length;"))
+
+            js.ExecuteScript("window.close = function () { window.closedByImage = true; };")
+            driver.FindElement(By.Id("btnDialogClose")).Click()
+            Assert.Equal(True, js.ExecuteScript("return window.closedByImage;"))
+            Assert.Equal(0L, js.ExecuteScript("return window.scriptErrors.length;"))
+        End Using
     End Sub
 End Class
