@@ -7,7 +7,7 @@ URL=http://127.0.0.1:8088/IP/BirthEntrySearch.aspx
 install() {
     local missing=""
     for p in mono:mono-complete fastcgi-mono-server4:mono-fastcgi-server4 nginx:nginx pg_ctlcluster:postgresql \
-             x86_64-w64-mingw32-windres:binutils-mingw-w64-x86-64 "$@"; do
+             x86_64-w64-mingw32-windres:binutils-mingw-w64-x86-64 cpp:cpp "$@"; do
         command -v "${p%%:*}" >/dev/null || PATH=$PATH:/usr/sbin command -v "${p%%:*}" >/dev/null || missing="$missing ${p#*:}"
     done
     if [ -n "$missing" ]; then

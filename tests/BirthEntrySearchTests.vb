@@ -1,17 +1,7 @@
-Imports System.IO
-Imports System.Net
-Imports System.Net.Http
-Imports System.Text.RegularExpressions
-Imports Npgsql
-Imports OpenQA.Selenium
-Imports OpenQA.Selenium.Chrome
-Imports OpenQA.Selenium.Support.UI
-Imports Xunit
-
 ' The jobs of the Birth Entry Search page, over HTTP against the site that run.sh serves, on rows of their own.
 Public Class BirthEntrySearchTests
-    Public Const Url As String = "http://127.0.0.1:8088/IP/BirthEntrySearch.aspx"
-    Public Const Database As String = "Host=127.0.0.1;Database=birthentry;Username=birthentry;Password=birthentry"
+    Private Const Url As String = "http://127.0.0.1:8088/IP/BirthEntrySearch.aspx"
+    Private Const Database As String = "Host=127.0.0.1;Database=birthentry;Username=birthentry;Password=birthentry"
 
     Private ReadOnly _client As New HttpClient()
     Private Shared ReadOnly _month As Date = New Date(Today.Year, Today.Month, 1)
@@ -24,7 +14,7 @@ Public Class BirthEntrySearchTests
                 New NpgsqlParameter("past", _month.AddMonths(-1).AddDays(14)), New NpgsqlParameter("d10", _month.AddDays(9)))
     End Sub
 
-    Public Shared Sub Execute(ByVal sql As String, ByVal ParamArray parameters As NpgsqlParameter())
+    Private Shared Sub Execute(ByVal sql As String, ByVal ParamArray parameters As NpgsqlParameter())
         Using con As New NpgsqlConnection(Database)
             con.Open()
             Dim cmd As New NpgsqlCommand(sql, con)
