@@ -27,11 +27,11 @@ build() {
     cp -r node_modules/jquery-ui-themes/themes/cupertino/images site/jqueryui/css/cupertino/
 }
 
+cluster() { pg_lsclusters -h | head -1 | awk '{print $1, $2}'; }
+
 database() {
-    local cluster
-    cluster=$(pg_lsclusters -h | head -1 | awk '{print $1, $2}')
-    [ -n "$cluster" ] || { pg_createcluster 15 main; cluster="15 main"; }
-    pg_ctlcluster $cluster start 2>/dev/null || true
+    [ -n "$(cluster)" ] || pg_createcluster 15 main
+    pg_ctlcluster $(cluster) start 2>/dev/null || true
     until su postgres -c "psql -qc 'SELECT 1'" >/dev/null 2>&1; do sleep 1; done
     su postgres -c "psql -qtAc \"SELECT 1 FROM pg_roles WHERE rolname = 'birthentry'\"" | grep -q 1 ||
         su postgres -c "psql -qc \"CREATE ROLE birthentry LOGIN PASSWORD 'birthentry'\""
@@ -68,7 +68,7 @@ case "${1:-}" in
         rc=0
         dotnet test tests -nologo || rc=$?
         stop
-        pg_ctlcluster $(pg_lsclusters -h | head -1 | awk '{print $1, $2}') stop
+        pg_ctlcluster $(cluster) stop
         exit $rc ;;
     *) echo "usage: $0 start|test|stop" >&2; exit 2 ;;
 esac
