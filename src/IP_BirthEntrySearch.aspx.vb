@@ -67,7 +67,7 @@ Partial Public Class IP_BirthEntrySearch
                 StrFilter = " AND BIRTHREGMAST.PT_NO =  '" + txtSearchPatientID.Value.Trim().Replace("'", "''") + "'   "
             End If
             If txtSearchPatientName.Value.Trim() <> "" And txtSearchPatientName.Value.Trim().Length > 0 Then
-                StrFilter = StrFilter + " AND UPPER( BIRTHREGMAST.PTC_PTNAME)  LIKE '" + txtSearchPatientName.Value.Trim().ToUpper().Replace("'", "") + "'  "
+                StrFilter = StrFilter + " AND UPPER( BIRTHREGMAST.PTC_PTNAME)  LIKE '%" + txtSearchPatientName.Value.Trim().ToUpper().Replace("'", "") + "%'  "
             End If
 
             If (txtSearchFromdate.Value <> "" And txtSearchToDate.Value = "") Then
@@ -104,6 +104,7 @@ Partial Public Class IP_BirthEntrySearch
         Catch ex As Exception
             Dim objAppSetting As New AppSettings
             objAppSetting.SaveTextToFile("SearchBirthEntry() ; Method Name : " & GetCurrentMethod().Name & ", Exception Name: " & ex.Message & " Exception Source : " & ex.Source, Nothing, "", "")
+            _genFunc.RunScript(Me, "ShowError('Error','Search failed, please try again.');", True)
         End Try
     End Sub
 

@@ -8,7 +8,7 @@ Public Class BirthEntrySearchTests
 
     Public Sub New()
         Execute("DELETE FROM BIRTHREGMAST; INSERT INTO BIRTHREGMAST (HO_CODE, BRD_DATE, PT_NO, IP_NO, PTC_PTNAME, BRC_HUSBAND) VALUES " &
-                "('H001', @d3, '0000000101', NULL, 'ANNA SMITH', 'JOHN SMITH'), ('H001', @d20, 'AB00000102', 'IP0102', 'MARY ONEIL', 'PAT ONEIL'), " &
+                "('H001', @d3, '0000000101', NULL, 'ANNA SMITH', 'JOHN SMITH'), ('H001', @d20, 'AB00000102', 'IP0102', 'MARY ONEIL', '<UNKNOWN>'), " &
                 "('H001', @past, '0000000103', NULL, 'RUTH PAST', 'TOM PAST'), ('H002', @d10, '0000000104', NULL, 'OTHER HOSPITAL', 'NONE')",
                 New NpgsqlParameter("d3", _month.AddDays(2)), New NpgsqlParameter("d20", _month.AddDays(19)),
                 New NpgsqlParameter("past", _month.AddMonths(-1).AddDays(14)), New NpgsqlParameter("d10", _month.AddDays(9)))
@@ -57,6 +57,7 @@ Public Class BirthEntrySearchTests
         Assert.Matches("0000000101\s*<input[^>]*value=""OP""", page)
         Assert.Matches("AB00000102\s*<input[^>]*value=""IP""[^>]*/>\s*<input[^>]*value=""IP0102""", page)
         Assert.Matches("ANNA SMITH\s*</td>\s*<td>\s*JOHN SMITH\s*<input[^>]*hdBrslNo[^>]*value=""\d+""", page)
+        Assert.Matches("MARY ONEIL\s*</td>\s*<td>\s*&lt;UNKNOWN&gt;", page)
         Assert.DoesNotContain("0000000103", page)
         Assert.DoesNotContain("0000000104", page)
     End Sub
@@ -80,6 +81,10 @@ Public Class BirthEntrySearchTests
 
         result = Search("", "", " 101", "")
         Assert.Matches("id=""txtSearchPatientID""[^>]*value=""0000000101""", result)
+        Assert.Contains("ANNA SMITH", result)
+        Assert.DoesNotContain("MARY ONEIL", result)
+
+        result = Search("", "", "", "nna smi")
         Assert.Contains("ANNA SMITH", result)
         Assert.DoesNotContain("MARY ONEIL", result)
 

@@ -310,8 +310,8 @@ Namespace ASP
         Public Sub __DataBind__control16(sender As Object, e As EventArgs)
             Dim literal As DataBoundLiteralControl = DirectCast(sender, DataBoundLiteralControl)
             Dim container As RepeaterItem = DirectCast(literal.BindingContainer, RepeaterItem)
-            literal.SetDataBoundString(0, Convert.ToString(container.DataItem("PTC_PTNAME"), CultureInfo.CurrentCulture))
-            literal.SetDataBoundString(1, Convert.ToString(container.DataItem("BRC_HUSBAND"), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("PTC_PTNAME"), CultureInfo.CurrentCulture)))
+            literal.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("BRC_HUSBAND"), CultureInfo.CurrentCulture)))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
