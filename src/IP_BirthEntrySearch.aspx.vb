@@ -38,7 +38,7 @@ Partial Public Class IP_BirthEntrySearch
     Protected Sub rptBirthSearch_ItemDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.RepeaterItemEventArgs) Handles rptBirthSearch.ItemDataBound
 
         If (e.Item.ItemType = ListItemType.Item Or e.Item.ItemType = ListItemType.AlternatingItem) Then
-            Dim strdate As String = CType(CType(e.Item.FindControl("lblbrddate"), Label).Text, String)
+            Dim strdate As String = CType(e.Item.FindControl("lblbrddate"), Label).Text
             Dim followupDate As Date
             _genFunc.ConvertToDate(strdate, followupDate, "dd/MM/yyyy")
             CType(e.Item.FindControl("lblbrddate"), Label).Text = followupDate.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
