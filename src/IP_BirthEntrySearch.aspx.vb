@@ -39,9 +39,9 @@ Partial Public Class IP_BirthEntrySearch
 
         If (e.Item.ItemType = ListItemType.Item Or e.Item.ItemType = ListItemType.AlternatingItem) Then
             Dim strdate As String = CType(e.Item.FindControl("lblbrddate"), Label).Text
-            Dim followupDate As Date
-            _genFunc.ConvertToDate(strdate, followupDate, "dd/MM/yyyy")
-            CType(e.Item.FindControl("lblbrddate"), Label).Text = followupDate.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
+            Dim birthDate As Date
+            _genFunc.ConvertToDate(strdate, birthDate, "dd/MM/yyyy")
+            CType(e.Item.FindControl("lblbrddate"), Label).Text = birthDate.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
         End If
 
     End Sub
