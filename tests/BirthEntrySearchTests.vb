@@ -1,4 +1,4 @@
-' The jobs of the Birth Entry Search page, over HTTP against the site that run.sh serves, on rows of their own.
+' What the Birth Entry Search page does, over HTTP against the site that run.sh serves, on rows of their own.
 Public Class BirthEntrySearchTests
     Private Const Url As String = "http://127.0.0.1:8088/IP/BirthEntrySearch.aspx"
     Private Const Database As String = "Host=127.0.0.1;Database=birthentry;Username=birthentry;Password=birthentry"
